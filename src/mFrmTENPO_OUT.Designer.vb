@@ -587,7 +587,7 @@ Partial Class mFrmTenpo_OUT
         DataGridViewCellStyle20.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         Me.Fbankkana.DefaultCellStyle = DataGridViewCellStyle20
         Me.Fbankkana.HeaderText = "振込銀行カナ"
-        Me.Fbankkana.Name = "Fbankkana"
+        Me.Fbankkana.Name = "FBANKKANA"
         Me.Fbankkana.ReadOnly = True
         '
         'FSTENCD
@@ -663,7 +663,7 @@ Partial Class mFrmTenpo_OUT
         '
         Me.Fcode.DataPropertyName = "Fcode"
         Me.Fcode.HeaderText = "口座コード"
-        Me.Fcode.Name = "Fcode"
+        Me.Fcode.Name = "FCODE"
         Me.Fcode.ReadOnly = True
         '
         'ZAIMUCD1

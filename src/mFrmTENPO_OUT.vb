@@ -127,6 +127,7 @@ Public Class mFrmTenpo_OUT
         Public mstrMemo1 As String
         Public mstrMemo2 As String
     End Structure
+    Dim mudt項目Data(38) As 項目
     ''' <summary>
     ''' 画面定義ＸＭＬ読込(ReadXml)
     ''' </summary>
