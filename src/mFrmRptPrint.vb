@@ -13,18 +13,21 @@ Public Class mFrmRptPrint
     Dim mintRow As Integer
     Dim mfntTitle As New Font("ＭＳ ゴシック", 14, FontStyle.Bold)
     Dim mfntBody As New Font("ＭＳ ゴシック", 9)
-    '印字列（ポイント）: 項目名, 見出し, 左端; 用紙 A4 = 595 x 842
+    Dim mfmtCell As New StringFormat(StringFormatFlags.NoWrap)
+    '印字列（1/100インチ）: 項目名, 見出し, 左端; 用紙 A4 = 827 x 1169
     Dim mstrCol() As String = {"CD", "NM", "KANA", "ZIPCD", "ADDR1", "TEL"}
     Dim mstrHead() As String = {"店舗ｺｰﾄﾞ", "店舗名", "カナ", "郵便番号", "住所", "電話番号"}
-    Dim msngLeft() As Single = {36, 86, 206, 316, 371, 491, 559}
-    Const TOP_Y As Single = 36
-    Const LINE_H As Single = 14
-    Const ROW_PER_PAGE As Integer = 50
+    Dim msngLeft() As Single = {50, 120, 290, 430, 510, 677, 777}
+    Const TOP_Y As Single = 50
+    Const LINE_H As Single = 20
+    Const ROW_PER_PAGE As Integer = 45
     Dim mstrEndMsg() As String = {"", "表示しました。", "即印字終了しました。", "ＰＤＦ書出し終了しました。"}
 
     Public Sub New()
         mdocPrint.DefaultPageSettings.PaperSize = New Printing.PaperSize("A4", 827, 1169)
         mdocPrint.DocumentName = "店舗マスタ一覧"
+        Me.Text = mdocPrint.DocumentName
+        Me.WindowState = FormWindowState.Maximized
     End Sub
 
     Private Sub mFrmRptPrint_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
@@ -72,39 +75,45 @@ Public Class mFrmRptPrint
     End Sub
 
     ''' <summary>
-    ''' One page: title, column heads, up to ROW_PER_PAGE stores and the page number. Drawn in
-    ''' points, so the printed page and the preview agree.
+    ''' One page, in 1/100 inch: title, column heads, up to ROW_PER_PAGE stores and the page number.
     ''' </summary>
     Private Sub mdocPrint_PrintPage(ByVal sender As Object, ByVal e As Printing.PrintPageEventArgs) Handles mdocPrint.PrintPage
         Dim g As Graphics = e.Graphics
         Dim i, intLine As Integer
-        Dim sngY As Single = TOP_Y + 30
-        Dim fmt As New StringFormat(StringFormatFlags.NoWrap)
+        Dim sngY As Single = TOP_Y + 40
 
-        g.PageUnit = GraphicsUnit.Point
-        g.DrawString(mdocPrint.DocumentName, mfntTitle, Brushes.Black, msngLeft(0), TOP_Y)
+        ' Mono draws a printer page in points and enlarges its text by 100/72: drawn in points at
+        ' 72/100 scale, the printed page matches the preview, which is right in 1/100 inch.
+        If Not mdocPrint.PrintController.IsPreview AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then
+            g.PageUnit = GraphicsUnit.Point
+            g.ScaleTransform(0.72, 0.72)
+        End If
+        subDrawText(g, mdocPrint.DocumentName, mfntTitle, msngLeft(0), TOP_Y, 400)
         For i = 0 To mstrHead.Length - 1
-            g.DrawString(mstrHead(i), mfntBody, Brushes.Black, msngLeft(i), sngY)
+            subDrawText(g, mstrHead(i), mfntBody, msngLeft(i), sngY, msngLeft(i + 1) - msngLeft(i) - 5)
         Next
         sngY += LINE_H
         g.DrawLine(Pens.Black, msngLeft(0), sngY, msngLeft(mstrCol.Length), sngY)
         Do While intLine < ROW_PER_PAGE AndAlso mintRow < gDBTable.Rows.Count
-            sngY += 2
+            sngY += 4
             For i = 0 To mstrCol.Length - 1
                 If gDBTable.Columns.Contains(mstrCol(i)) Then
-                    g.DrawString(gDBTable.Rows(mintRow).Item(mstrCol(i)).ToString, mfntBody, Brushes.Black, _
-                                 New RectangleF(msngLeft(i), sngY, msngLeft(i + 1) - msngLeft(i) - 4, LINE_H), fmt)
+                    subDrawText(g, gDBTable.Rows(mintRow).Item(mstrCol(i)).ToString, mfntBody, msngLeft(i), sngY, msngLeft(i + 1) - msngLeft(i) - 5)
                 End If
             Next
-            sngY += LINE_H - 2
+            sngY += LINE_H - 4
             mintRow += 1
             intLine += 1
         Loop
-        g.DrawString("- " & ((mintRow - 1) \ ROW_PER_PAGE + 1) & " -", mfntBody, Brushes.Black, 280, 800)
+        subDrawText(g, "- " & ((mintRow - 1) \ ROW_PER_PAGE + 1) & " -", mfntBody, 390, 1110, 100)
 
         gcntFP.mcntFPintPbar(1) = mintRow
         gcntFP.cntsubFP_Disp(6)
         e.HasMorePages = mintRow < gDBTable.Rows.Count
+    End Sub
+
+    Private Sub subDrawText(ByVal g As Graphics, ByVal strText As String, ByVal fnt As Font, ByVal sngX As Single, ByVal sngY As Single, ByVal sngWidth As Single)
+        g.DrawString(strText, fnt, Brushes.Black, New RectangleF(sngX, sngY, sngWidth, LINE_H * 2), mfmtCell)
     End Sub
 
     Private Sub mdocPrint_EndPrint(ByVal sender As Object, ByVal e As Printing.PrintEventArgs) Handles mdocPrint.EndPrint

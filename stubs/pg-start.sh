@@ -14,7 +14,7 @@ if ! runuser -u postgres -- "$bin/pg_ctl" -D "$dir/data" status >/dev/null 2>&1;
         -o "-c listen_addresses=127.0.0.1 -p $port -k $dir" start >/dev/null
 fi
 psql() { PGOPTIONS="-c client_min_messages=warning" runuser -u postgres -- /usr/bin/psql -h "$dir" -p $port -q -v ON_ERROR_STOP=1 "$@"; }
-psql -d postgres -c "DROP DATABASE IF EXISTS tenpo" -c "DROP ROLE IF EXISTS tenpo" \
+psql -d postgres -c "DROP DATABASE IF EXISTS tenpo WITH (FORCE)" -c "DROP ROLE IF EXISTS tenpo" \
      -c "CREATE ROLE tenpo LOGIN PASSWORD 'tenpo'" -c "CREATE DATABASE tenpo OWNER tenpo ENCODING 'UTF8'"
 for f in "$root/src/SQL/schema.sql" "$root/stubs/postgres/compat.sql" ${1:+"$root/stubs/postgres/sample.sql"}; do
     psql -U tenpo -d tenpo -f - < "$f"
