@@ -668,7 +668,7 @@ Public Class mFrmTenpo_OUT
         If mbln有効(21) Then strSQL_H = strSQL_H & "," & "NVL(FKOZA    ,0   ) AS FKOZA "
         If mbln有効(22) Then strSQL_H = strSQL_H & "," & "NVL(FNAME    ,' ' ) AS FNAME "
         If mbln有効(23) Then strSQL_H = strSQL_H & "," & "NVL(FBANKCD    ,0 ) AS FBANKCD "
-        If mbln有効(19) Then strSQL_H = strSQL_H & "," & "NVL(FSTENCD    ,0 ) AS FSTENCD "
+        If mbln有効(24) Then strSQL_H = strSQL_H & "," & "NVL(FSTENCD    ,0 ) AS FSTENCD "
         ' This order (26, 27, 28, then 25) is also the order fcCSV_Write_Title writes its captions
         ' and the order fcCSV_Write_Item reads columns by position. Change all three together.
         If mbln有効(26) Then strSQL_H = strSQL_H & "," & "NVL(FNAMEKANA , ' ') AS FNAMEKANA "
@@ -903,7 +903,7 @@ Public Class mFrmTenpo_OUT
 
     Private Sub sbSetColum有効(ByVal bln有効() As Boolean)
 
-        dgvBody.Columns("ZIPCD").Visible = bln有効(4)
+        dgvBody.Columns("ZIPCD").Visible = bln有効(5)
         dgvBody.Columns("ADDR1").Visible = bln有効(6)
         dgvBody.Columns("ADDR2").Visible = bln有効(7)
         dgvBody.Columns("TEL").Visible = bln有効(8)

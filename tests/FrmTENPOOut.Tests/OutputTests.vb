@@ -26,6 +26,7 @@ Public Class OutputTests
         Assert.StartsWith("店舗ｺｰﾄﾞ,店舗名（漢字）,店舗名（カナ）,郵便番号,", strLine(1))
         Assert.Equal(7, strLine.Length)
         Assert.StartsWith("1,本店,ﾎﾝﾃﾝ,100-0001,東京都千代田区,", strLine(2))
+        Assert.EndsWith(",100,0,0,", strLine(2))
         Assert.StartsWith("120,", strLine(6))
         Assert.Equal("ＣＳＶ書出し終了しました。", frm.CntFP.mcntFPstrMsg)
         PressKey(frm, 1)
