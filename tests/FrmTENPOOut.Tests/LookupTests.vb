@@ -4,13 +4,7 @@ Imports System.IO
 ''' The lookup mode, as a calling program uses it, and the rules of the key panel and input box.
 ''' </summary>
 Public Class LookupTests
-    Implements IDisposable
-
-    Private frm As mFrmTenpo_OUT
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        If frm IsNot Nothing AndAlso Not frm.IsDisposed Then frm.Close()
-    End Sub
+    Inherits FormTest
 
     Private Sub Lookup(ByVal frmIn As mFrmTenpo_OUT, ByVal intKaisya As Integer, ByVal ParamArray intOff() As Integer)
         frmIn.gintInMode = 0

@@ -1,19 +1,15 @@
 Imports System.IO
 
 Public Class OutputTests
-    Implements IDisposable
+    Inherits FormTest
 
-    Private frm As mFrmTenpo_OUT = StartForm()
     Private strDir As String = Path.Combine(Path.GetTempPath(), "tenpo-tests")
     Private Shared Shift_JIS As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
 
     Public Sub New()
+        frm = StartForm()
         If Directory.Exists(strDir) Then Directory.Delete(strDir, True)
         Directory.CreateDirectory(strDir)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        If Not frm.IsDisposed Then frm.Close()
     End Sub
 
     <Fact>

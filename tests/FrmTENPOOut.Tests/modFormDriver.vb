@@ -78,3 +78,14 @@ Module modFormDriver
         Return Nothing
     End Function
 End Module
+
+''' <summary>Closes the form that a test started.</summary>
+Public MustInherit Class FormTest
+    Implements IDisposable
+
+    Protected frm As mFrmTenpo_OUT
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If frm IsNot Nothing AndAlso Not frm.IsDisposed Then frm.Close()
+    End Sub
+End Class

@@ -1,33 +1,22 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-Public Class TENPOFormTests
-    Implements IDisposable
+Public Class SearchTests
+    Inherits FormTest
 
-    Private frm As mFrmTenpo_OUT
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        If frm IsNot Nothing AndAlso Not frm.IsDisposed Then frm.Close()
+    Public Sub New()
+        frm = StartForm()
     End Sub
 
     <Fact>
     Public Sub Start_ListsTheSettingsCompanyInCodeOrder()
-        frm = StartForm()
         Assert.StartsWith("店舗マスタ出力処理 (Ver ", frm.lblTITLE.Text)
         Assert.Equal("店舗ｺｰﾄﾞ", frm.dgvBody.Columns("CD").HeaderText)
         Assert.Equal("店舗名（漢字）", frm.dgvBody.Columns("NM").HeaderText)
         Assert.Equal("1,2,12,21,120", ListedCodes())
         Assert.True(frm.dgvBody.Visible)
         Assert.Equal("本店", frm.dgvBody.Rows(0).Cells("NM").Value)
-    End Sub
-End Class
-
-Public Class SearchTests
-    Implements IDisposable
-
-    Private frm As mFrmTenpo_OUT = StartForm()
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        If Not frm.IsDisposed Then frm.Close()
+        Assert.True(frm.CntFP.mcntFPintF_FUNC(3))
+        Assert.False(frm.CntFP.mcntFPintF_FUNC(12))
     End Sub
 
     <Fact>
