@@ -60,8 +60,8 @@ Namespace Global.cntFkeyPanel86
                     For i = 1 To 12
                         mcmdKey(i).Text = mcntFPstrL_NAME(i) & vbCrLf & mcntFPstrB_NAME(i)
                         mcmdKey(i).Enabled = mcntFPintF_FUNC(i)
-                        mcmdKey(i).BackColor = If(mcntFPcolBColor(i).IsEmpty, SystemColors.Control, mcntFPcolBColor(i))
-                        mcmdKey(i).ForeColor = If(mcntFPcolFColor(i).IsEmpty, SystemColors.ControlText, mcntFPcolFColor(i))
+                        mcmdKey(i).BackColor = mcntFPcolBColor(i)
+                        mcmdKey(i).ForeColor = mcntFPcolFColor(i)
                     Next
                 Case 5
                     mlblMsg.Text = mcntFPstrMsg

@@ -27,11 +27,13 @@ Public Class mFrmRptPrint
         mdocPrint.DefaultPageSettings.PaperSize = New Printing.PaperSize("A4", 827, 1169)
         mdocPrint.DocumentName = "店舗マスタ一覧"
         Me.Text = mdocPrint.DocumentName
-        Me.WindowState = FormWindowState.Maximized
     End Sub
 
     Private Sub mFrmRptPrint_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        If gintPrintType = 1 Then Me.Document = mdocPrint
+        If gintPrintType = 1 Then
+            Me.Document = mdocPrint
+            Me.WindowState = FormWindowState.Maximized
+        End If
     End Sub
 
     Private Sub mFrmRptPrint_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
