@@ -30,30 +30,49 @@ Module modFormDriver
         Return String.Join(",", gDBTable.Rows.Cast(Of DataRow).Select(Function(r) r("CD").ToString))
     End Function
 
+    Private mtmrWaiting As New List(Of Timer)
+
     ''' <summary>
-    ''' Runs act on the next modal form that opens while the code under test waits on it.
+    ''' Runs act on the next modal form that opens while the code under test waits on it, and that fits.
     ''' </summary>
-    Public Sub OnDialog(ByVal act As Action(Of Form))
+    Public Sub OnDialog(ByVal act As Action(Of Form), Optional ByVal fits As Func(Of Form, Boolean) = Nothing)
         Dim tmr As New Timer With {.Interval = 50}
         AddHandler tmr.Tick, Sub()
                                  For Each frm As Form In Application.OpenForms
-                                     If frm.Modal AndAlso frm.Visible Then
+                                     If frm.Modal AndAlso frm.Visible AndAlso (fits Is Nothing OrElse fits(frm)) Then
                                          tmr.Stop()
+                                         mtmrWaiting.Remove(tmr)
                                          act(frm)
                                          Return
                                      End If
                                  Next
                              End Sub
+        mtmrWaiting.Add(tmr)
         tmr.Start()
     End Sub
+
+    ''' <summary>Stops the waits that a failed test left and drops the dialogs it left open.</summary>
+    Public Sub EndWaits()
+        For Each tmr As Timer In mtmrWaiting
+            tmr.Stop()
+        Next
+        mtmrWaiting.Clear()
+        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
+            frm.Dispose()
+        Next
+    End Sub
+
+    Private Function MessageText(ByVal frm As Form) As FieldInfo
+        Return frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+    End Function
 
     ''' <summary>Closes the next message box and returns a holder that receives its text.</summary>
     Public Function NextMessage() As String()
         Dim strText(0) As String
         OnDialog(Sub(frm)
-                     strText(0) = frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
+                     strText(0) = MessageText(frm).GetValue(frm)
                      frm.Close()
-                 End Sub)
+                 End Sub, Function(frm) MessageText(frm) IsNot Nothing)
         Return strText
     End Function
 
@@ -66,7 +85,7 @@ Module modFormDriver
                          FileNameBox(frm).Text = strFile
                          CType(frm.AcceptButton, Button).PerformClick()
                      End If
-                 End Sub)
+                 End Sub, Function(frm) MessageText(frm) Is Nothing)
     End Sub
 
     Private Function FileNameBox(ByVal ctl As Control) As Control
@@ -87,5 +106,6 @@ Public MustInherit Class FormTest
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If frm IsNot Nothing AndAlso Not frm.IsDisposed Then frm.Close()
+        EndWaits()
     End Sub
 End Class
