@@ -37,7 +37,6 @@ Namespace Global.cntFkeyPanel86
             mpgbBar.SetBounds(570, 60, 210, 24)
             Me.Controls.Add(mlblMsg)
             Me.Controls.Add(mpgbBar)
-            mcntFP_Init()
         End Sub
 
         Public Sub mcntFP_Init()
