@@ -637,10 +637,10 @@ Public Class mFrmTenpo_OUT
         ' Array assignment copies the reference, so afterwards mbln有効 and the caller's gblnIn有効
         ' are one array.
         mbln有効 = gblnIn有効
-        ' Both boxes must hold a number, because converting empty or non-numeric text throws. The
-        ' values enter the SQL as integers, so no quoting is needed.
-        intKARA = txtinPnl1_F.Text
-        intMADE = txtinPnl1_T.Text
+        ' An empty box stands for its starting bound; non-numeric text throws. The values enter the
+        ' SQL as integers, so no quoting is needed.
+        intKARA = IIf(txtinPnl1_F.Text = "", mintCD_From, txtinPnl1_F.Text)
+        intMADE = IIf(txtinPnl1_T.Text = "", mintCD_To, txtinPnl1_T.Text)
 
         strSQL_H = strSQL_H & "SELECT "
         ' Item 2 must be enabled, because every later column begins with a comma.
@@ -1184,6 +1184,7 @@ Public Class mFrmTenpo_OUT
     Private Sub txtinPnl1_F_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtinPnl1_F.LostFocus
 
         Dim strNM As String = Nothing
+        If txtinPnl1_F.Text = "" Then Return
         fncTENPO_GetNM(txtinPnl1_F.Text, strNM)
         txtinPnl1_F.Text = txtinPnl1_F.Text
         Me.lblinPnl1_F.Text = strNM
@@ -1251,7 +1252,7 @@ Public Class mFrmTenpo_OUT
     ''' </summary>
     Private Function sub範囲() As Boolean
         Dim intCD_F, intCD_T As Integer
-        intCD_F = txtinPnl1_F.Text
+        intCD_F = IIf(txtinPnl1_F.Text = "", mintCD_From, txtinPnl1_F.Text)
         intCD_T = txtinPnl1_T.Text
         If intCD_F > intCD_T Then
 

@@ -57,6 +57,14 @@ Public Class SearchTests
         Assert.Equal("横浜店", frm.lblinPnl1_T.Text)
         PressKey(frm, 11)
         Assert.Equal("2,12,21", ListedCodes())
+        frm.txtinPnl1_F.Text = ""
+        Raise(frm.txtinPnl1_F, "OnLostFocus", EventArgs.Empty)
+        Raise(frm.txtinPnl1_T, "OnLostFocus", EventArgs.Empty)
+        PressKey(frm, 11)
+        Assert.Equal("1,2,12,21", ListedCodes())
+        frm.txtinPnl1_T.Text = ""
+        PressKey(frm, 11)
+        Assert.Equal("1,2,12,21,120", ListedCodes())
     End Sub
 
     <Fact>
