@@ -727,7 +727,7 @@ Public Class mFrmTenpo_OUT
         NnsTxtSearch.Focus()
     End Sub
 
-    Private Sub rdbKana_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdbNm.CheckedChanged
+    Private Sub rdbNm_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdbNm.CheckedChanged
         Call pnlCd_Kana_Ctrl()
         NnsTxtSearch.Focus()
     End Sub
@@ -1154,7 +1154,7 @@ Public Class mFrmTenpo_OUT
         cboinPnl1_T.DisplayMember = "CDNM"
     End Sub
 
-    Private Sub cboinPnl1_F_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboinPnl1_F.SelectionChangeCommitted
+    Private Sub cboinPnl1_F_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboinPnl1_F.SelectionChangeCommitted
         ' SelectedIndex is used as a row index into gdtbTENPO, which holds only while the combo
         ' lists the table unsorted.
         With gdtbTENPO.Rows(cboinPnl1_F.SelectedIndex)
@@ -1181,7 +1181,7 @@ Public Class mFrmTenpo_OUT
         Me.SelectNextControl(txtinPnl1_F, True, True, True, True)    '同じコンテナにある対象コントロールの指定されたフォーカスへ
     End Sub
 
-    Private Sub txtinPnl1_F_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtinPnl1_F.LostFocus
+    Private Sub txtinPnl1_F_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtinPnl1_F.LostFocus
 
         Dim strNM As String = Nothing
         If txtinPnl1_F.Text = "" Then Return
@@ -1191,7 +1191,7 @@ Public Class mFrmTenpo_OUT
 
     End Sub
 
-    Private Sub cboinPnl1_T_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboinPnl1_T.SelectionChangeCommitted
+    Private Sub cboinPnl1_T_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboinPnl1_T.SelectionChangeCommitted
 
         With gdtbTENPO.Rows(cboinPnl1_T.SelectedIndex)
             txtinPnl1_T.Text = CStr(.Item("CD"))
@@ -1216,7 +1216,7 @@ Public Class mFrmTenpo_OUT
         Me.SelectNextControl(txtinPnl1_T, True, True, True, True)
     End Sub
 
-    Private Sub txtinPnl1_T_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtinPnl1_T.LostFocus
+    Private Sub txtinPnl1_T_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtinPnl1_T.LostFocus
 
         Dim strNM As String = Nothing
         ' An empty box is left alone, and the name is looked up only when from is not above to.
