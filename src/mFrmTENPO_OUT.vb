@@ -570,8 +570,8 @@ Public Class mFrmTenpo_OUT
                 mFrmRptPrint = Nothing
             Case FＰＤＦ
                 intRtn = subPDFFile_Out()
-                ' CSV_WRITE_OK is 0; the PDF is produced only after the save dialog succeeds.
-                If intRtn = 0 Then
+                ' The PDF is produced only after the save dialog succeeds.
+                If intRtn = CSV_WRITE_OK Then
                     gintPrintType = 3
                     mFrmRptPrint.ShowDialog()
                     mFrmRptPrint = Nothing
