@@ -964,7 +964,6 @@ Public Class mFrmTenpo_OUT
     End Sub
 
     Private Sub sbＣＳＶ書出処理()
-        Dim strFileName As String
         Dim intRet As Integer
         Dim strTITLE As String
         '共通項目の設定 ----------------------------------------------------------
@@ -981,7 +980,6 @@ Public Class mFrmTenpo_OUT
         gobjCommDB.mstrCSV_Write_Filter_Chk = ".CSV"        'Filterの設定
         '------------------------------------------------------------------------------------------------------
         gobjCommDB.pfcCSV_Write_Main()
-        strFileName = gobjCommDB.mstrCSV_Write_File_Name    '書き込みファイル名
         intRet = gobjCommDB.mintCSV_Write_Status
         '------------------------------------------------------------------------------------------------------
         ''ステータスコード
@@ -1126,7 +1124,6 @@ Public Class mFrmTenpo_OUT
 
     End Sub
     Private Sub subGetTENPONM()
-        Dim strSQL As String = ""
         Dim dgcols(0) As DataColumn
 
         ' Columns and the primary key are created once; later calls refill the same table.
@@ -1186,7 +1183,6 @@ Public Class mFrmTenpo_OUT
         Dim strNM As String = Nothing
         If txtinPnl1_F.Text = "" Then Return
         fncTENPO_GetNM(txtinPnl1_F.Text, strNM)
-        txtinPnl1_F.Text = txtinPnl1_F.Text
         Me.lblinPnl1_F.Text = strNM
 
     End Sub
@@ -1225,7 +1221,6 @@ Public Class mFrmTenpo_OUT
         Else
             If sub範囲() Then
                 fncTENPO_GetNM(txtinPnl1_T.Text, strNM)
-                txtinPnl1_T.Text = txtinPnl1_T.Text
                 Me.lblinPnl1_T.Text = strNM
             End If
         End If
