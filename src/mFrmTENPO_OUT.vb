@@ -569,7 +569,7 @@ Public Class mFrmTenpo_OUT
                 mFrmRptPrint.ShowDialog()
                 mFrmRptPrint = Nothing
             Case FＰＤＦ
-                intRtn = subPDFFile_Out()
+                intRtn = fcPDFFile_Out()
                 ' The PDF is produced only after the save dialog succeeds.
                 If intRtn = CSV_WRITE_OK Then
                     gintPrintType = 3
@@ -585,7 +585,7 @@ Public Class mFrmTenpo_OUT
 
         End Select
     End Sub
-    Private Function subPDFFile_Out() As Integer
+    Private Function fcPDFFile_Out() As Integer
         Dim intRtn As Integer
         Dim strTITLE As String
         '共通項目の設定 ----------------------------------------------------------
@@ -612,7 +612,7 @@ Public Class mFrmTenpo_OUT
             Case Else
                 MsgBox("ＰＤＦ書込み　エラーが検出されました。 ", MsgBoxStyle.OkOnly, "キャンセル")
         End Select
-        subPDFFile_Out = intRtn
+        fcPDFFile_Out = intRtn
 
     End Function
 
@@ -1219,7 +1219,7 @@ Public Class mFrmTenpo_OUT
         If txtinPnl1_T.Text = "" Then
             'NNSエラーチェックすり抜けなしの初期値のままであればなにもしない
         Else
-            If sub範囲() Then
+            If fc範囲() Then
                 fncTENPO_GetNM(txtinPnl1_T.Text, strNM)
                 Me.lblinPnl1_T.Text = strNM
             End If
@@ -1245,7 +1245,7 @@ Public Class mFrmTenpo_OUT
     ''' Equal codes pass. When from is above to, message 16 is shown and False returned. If the
     ''' message cannot be read, the function ends with its default False.
     ''' </summary>
-    Private Function sub範囲() As Boolean
+    Private Function fc範囲() As Boolean
         Dim intCD_F, intCD_T As Integer
         intCD_F = IIf(txtinPnl1_F.Text = "", mintCD_From, txtinPnl1_F.Text)
         intCD_T = txtinPnl1_T.Text
